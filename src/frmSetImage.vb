@@ -498,7 +498,7 @@ Public Class frmSetImage
         gSetImage.ImageWhite = CUInt(nudWhite.Value)
 
         'グレースケール
-        If rdoWhiteBlack.Checked = True Then
+        If rdoGrayScale.Checked = True Then
             gSetImage.ImgGrayScale = True
         Else
             gSetImage.ImgGrayScale = False

@@ -82,10 +82,6 @@ Module mdlFileIO
     Private Const INI_KEY_MULTIBCD As String = "MULTIBCD"
     Private Const INI_KEY_MULTIIMG As String = "MULTIIMG"
 
-    ' INIファイル読み込み
-    Public Declare Ansi Function GetPrivateProfileString Lib "KERNEL32.DLL" Alias "GetPrivateProfileStringA" (ByVal lpAppName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
-    ' INIファイル書き込み
-    Public Declare Ansi Function WritePrivateProfileString Lib "KERNEL32.DLL" Alias "WritePrivateProfileStringA" (ByVal lpAppName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
     '
     ' 関数名　　：GetGlobalData
     ' 機能概要　：構造体にグローバル変数を格納
