@@ -86,15 +86,21 @@ Module Ui
     Public Function CloseMessageBox() As String
         Dim text As String = ""
         WaitFor(Function()
-                    Dim box As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm")
+                    Dim box As Form = MessageBoxOpen()
                     If box Is Nothing Then
                         Return False
                     End If
-                    text = String.Join(" ", box.Controls.Cast(Of Control)().Select(Function(c) c.Text)) & " " & box.Text
+                    ' Mono's message box draws its text itself, from this field
+                    text = CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box))
                     box.Close()
                     Return True
                 End Function, "a message box")
         Return text
+    End Function
+
+    ''' <summary>The open message box, or Nothing; call it on the form thread.</summary>
+    Public Function MessageBoxOpen() As Form
+        Return Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm")
     End Function
 
     ''' <summary>Closes what a failed test left open.</summary>
