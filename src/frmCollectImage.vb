@@ -253,6 +253,7 @@ Public Class frmCollectImage
         If gSetMail.SendTiming = 1 Then
             Send_Mail_Process(gSetLogFile)
             gSetLogFile.Clear()
+            gSetLogFile.Add(SetLogFile(gSetLogFile))   '次の記録の保存先
 
         End If
 
@@ -311,9 +312,8 @@ Public Class frmCollectImage
 
         '送信タイミング(時間ごと）
         If gSetMail.SendTiming = 4 Then
-            ' SendTiming is always 4 inside this branch, so the interval is 4 × 60 × 60 × 1000 =
-            ' 14,400,000 ms, four hours.
-            MailTimer.Interval = CInt((gSetMail.SendTiming * 60 * 60 * 1000))
+            ' The interval is SpecifiedTime hours, e.g. 4 × 60 × 60 × 1000 = 14,400,000 ms for 4.
+            MailTimer.Interval = CInt((gSetMail.SpecifiedTime * 60 * 60 * 1000))
             MailTimer.Enabled = True
         End If
     End Sub
@@ -563,6 +563,7 @@ Public Class frmCollectImage
         Send_Mail_Process(gSetLogFile)
 
         gSetLogFile.Clear()
+        gSetLogFile.Add(SetLogFile(gSetLogFile))   '次の記録の保存先
 
 
         'タイマー再起動

@@ -461,9 +461,9 @@ Public Class frmCollectMulti
 
         'メール送信用のタイマー
         If gSetMail.SendTiming = 4 Then
-            ' Only reached when SendTiming is 4, so the interval is 4 hours: 4 × 60 × 60 × 1000 =
-            ' 14,400,000 ms, which fits the Integer that Timer.Interval takes.
-            MailTimer.Interval = CInt(CLng(gSetMail.SendTiming) * 60 * 60 * 1000)
+            ' The interval is SpecifiedTime hours, e.g. 4 × 60 × 60 × 1000 = 14,400,000 ms for 4,
+            ' which fits the Integer that Timer.Interval takes.
+            MailTimer.Interval = CInt(CLng(gSetMail.SpecifiedTime) * 60 * 60 * 1000)
             MailTimer.Enabled = True
         End If
 
@@ -588,6 +588,7 @@ Public Class frmCollectMulti
             'ログファイルオブジェクトを送る
             Send_Mail_Process(gSetLogFile)
             gSetLogFile.Clear()
+            gSetLogFile.Add(SetLogFile(gSetLogFile))   '次の記録の保存先
         End If
 
         'バーコード回数初期化
@@ -987,6 +988,7 @@ Public Class frmCollectMulti
 
         'ログファイルオブジェクトをクリア
         gSetLogFile.Clear()
+        gSetLogFile.Add(SetLogFile(gSetLogFile))   '次の記録の保存先
 
         'タイマーを再始動します。
         MailTimer.Enabled = True

@@ -260,6 +260,7 @@ Public Class frmCollectOne
         If gSetMail.SendTiming = 1 Then
             Send_Mail_Process(gSetLogFile)
             gSetLogFile.Clear()
+            gSetLogFile.Add(SetLogFile(gSetLogFile))   '次の記録の保存先
         End If
 
         '--- タイマー開始 ---
@@ -300,7 +301,7 @@ Public Class frmCollectOne
         ' 時間指定の場合のみ、指定時間間隔毎に送信処理を行うタイマーを設定
         If gSetMail.SendTiming = 4 Then
             ' 時間指定値 [時] ⇒ Mill秒 に変換してタイマーの時間にセット
-            MailTimer.Interval = CInt(gSetMail.SendTiming * 60 * 60 * 1000)
+            MailTimer.Interval = CInt(gSetMail.SpecifiedTime * 60 * 60 * 1000)
             MailTimer.Enabled = True
         End If
     End Sub
@@ -567,6 +568,7 @@ Public Class frmCollectOne
         Send_Mail_Process(gSetLogFile)
         ' Clearing after the send keeps each mail from repeating earlier records.
         gSetLogFile.Clear()
+        gSetLogFile.Add(SetLogFile(gSetLogFile))   '次の記録の保存先
 
         ' タイマー再開
         MailTimer.Enabled = True

@@ -730,8 +730,10 @@ Module mdlFileIO
             End If
 
             smtp.Send(msg)
-            ' Disposing the message releases the attachment file streams. The files stay open
-            ' until then, so deleting them has to come after this line.
+            ' Disposing the attachments releases the log file streams (under Mono, disposing the
+            ' message alone does not). The files stay open until then, so deleting them or writing
+            ' the next record has to come after this line.
+            msg.Attachments.Dispose()
             msg.Dispose()
 
             '送信後削除
@@ -741,6 +743,7 @@ Module mdlFileIO
                 Next
             End If
         Catch ex As Exception
+            msg.Attachments.Dispose()
             msg.Dispose()
             MessageBox.Show("メール送信に失敗しました", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Hand)
         End Try

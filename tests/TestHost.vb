@@ -49,7 +49,14 @@ Module Ui
         Dim done As New ManualResetEvent(False)
         Start()
         prvHost.BeginInvoke(Sub()
-                                a()
+                                Try
+                                    a()
+                                Catch ex As Exception
+                                    ' what escapes a modal dialog's loop ends here
+                                    SyncLock prvErrors
+                                        prvErrors.Add(ex)
+                                    End SyncLock
+                                End Try
                                 done.Set()
                             End Sub)
         Return done
@@ -110,6 +117,9 @@ Module Ui
                     frm.Dispose()
                 Next
             End Sub)
+        ' what the disposed forms' handlers still throw belongs to the test that left them
+        Thread.Sleep(300)
+        Run(Sub() Application.DoEvents())
         SyncLock prvErrors
             prvErrors.Clear()
         End SyncLock
