@@ -222,4 +222,44 @@ Public Class SettingsTests
         Assert.Equal("to@localhost", gSetMail.MailSendAddr)
         Ui.Run(Sub() main.Close())
     End Sub
+
+    <Fact>
+    Public Sub TheProgramStartsWithTheMainWindowLoadingTheSettings()
+        Settings.Fresh("")
+        Directory.Delete(Path.Combine(Home, APP_FOLDER), True)
+        Using program As Process = Process.Start(New ProcessStartInfo("mono", "Tottokun.exe") With {
+                .UseShellExecute = False, .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory})
+            Try
+                ' the main window's Load reads the settings, which makes the folder and the INI file
+                Dim limit As DateTime = DateTime.Now.AddSeconds(20)
+                Do Until File.Exists(IniFile) OrElse program.HasExited OrElse DateTime.Now > limit
+                    Threading.Thread.Sleep(100)
+                Loop
+                Assert.True(File.Exists(IniFile))
+                Threading.Thread.Sleep(500)
+                Assert.False(program.HasExited)
+            Finally
+                If Not program.HasExited Then
+                    program.Kill()
+                End If
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub VersionDialogShowsTheVersionAndClosesOnOk()
+        Settings.Fresh("")
+        Dim main As frmMain = ShowMain()
+        UseDialog(Of frmVersion)(main, main.バージョン情報ToolStripMenuItem,
+            Sub(dlg)
+                Dim version As Version = GetType(frmVersion).Assembly.GetName().Version
+                Assert.Equal({version.Major.ToString(), version.Minor.ToString(), version.Revision.ToString()},
+                             {dlg.lblMajor.Text, dlg.lblMinor.Text, dlg.lblRevision.Text})
+                Assert.NotNull(dlg.picNorraria.Image)
+                Assert.NotNull(dlg.PictureBox1.Image)
+                Assert.NotNull(dlg.Icon)
+                dlg.btnOK.PerformClick()
+            End Sub)
+        Ui.Run(Sub() main.Close())
+    End Sub
 End Class
