@@ -116,11 +116,9 @@ Module WelHwComDll
             Return -4
         End If
         Do While port.Received.Count < intLen
-            intRet = Fill(port, CInt(Math.Max(0, (dtLimit - DateTime.Now).TotalMilliseconds)))
+            intRet = FillUntil(port, dtLimit)
             If intRet < 0 Then
                 Return intRet
-            ElseIf intRet = 0 AndAlso DateTime.Now >= dtLimit Then
-                Return -3
             End If
         Loop
         Try
@@ -149,13 +147,20 @@ Module WelHwComDll
                 port.Received.RemoveRange(0, intEnd + 1)
                 Return aStrFrame.Length
             End If
-            Dim intRet As Integer = Fill(port, CInt(Math.Max(0, (dtLimit - DateTime.Now).TotalMilliseconds)))
+            Dim intRet As Integer = FillUntil(port, dtLimit)
             If intRet < 0 Then
                 Return intRet
-            ElseIf intRet = 0 AndAlso DateTime.Now >= dtLimit Then
-                Return -3
             End If
         Loop
+    End Function
+
+    ' 期限までに届いたバイトを受信済みに加える。戻り値は加えたバイト数、期限切れなら-3、切断なら-2
+    Private Function FillUntil(ByVal port As ComPort, ByVal dtLimit As DateTime) As Integer
+        Dim intRet As Integer = Fill(port, CInt(Math.Max(0, (dtLimit - DateTime.Now).TotalMilliseconds)))
+        If intRet = 0 AndAlso DateTime.Now >= dtLimit Then
+            Return -3
+        End If
+        Return intRet
     End Function
 
     ' 待ち時間内に届いたバイトを受信済みに加える。戻り値は加えたバイト数、切断なら-2

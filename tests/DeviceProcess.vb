@@ -54,10 +54,6 @@ Public Class DeviceProcess
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Environment.SetEnvironmentVariable("WELHWCOM_COM1", Nothing)
-        If Not prvProcess.HasExited Then
-            prvProcess.Kill()
-            prvProcess.WaitForExit()
-        End If
-        prvProcess.Dispose()
+        StopProcess(prvProcess)
     End Sub
 End Class

@@ -22,7 +22,11 @@ Public Class MailServer
             Directory.CreateDirectory(Path.Combine(prvDir, sub_dir))
         Next
         prvProcess = Process.Start(New ProcessStartInfo("/usr/bin/python3",
-            "-m aiosmtpd -n -l 127.0.0.1:" & Port.ToString() & " -c aiosmtpd.handlers.Mailbox " & prvDir) With {.UseShellExecute = False})
+            "-m aiosmtpd -n -l 127.0.0.1:" & Port.ToString() & " -c aiosmtpd.handlers.Mailbox " & prvDir) With {
+            .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+        ' read, so that the server neither blocks on its output nor holds the runner's
+        prvProcess.BeginOutputReadLine()
+        prvProcess.BeginErrorReadLine()
         Dim limit As DateTime = DateTime.Now.AddSeconds(20)
         Do
             Try
@@ -53,10 +57,6 @@ Public Class MailServer
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        If Not prvProcess.HasExited Then
-            prvProcess.Kill()
-            prvProcess.WaitForExit()
-        End If
-        prvProcess.Dispose()
+        StopProcess(prvProcess)
     End Sub
 End Class

@@ -227,23 +227,21 @@ Public Class SettingsTests
     Public Sub TheProgramStartsWithTheMainWindowLoadingTheSettings()
         Settings.Fresh("")
         Directory.Delete(Path.Combine(Home, APP_FOLDER), True)
-        Using program As Process = Process.Start(New ProcessStartInfo("mono", "Tottokun.exe") With {
-                .UseShellExecute = False, .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory})
-            Try
-                ' the main window's Load reads the settings, which makes the folder and the INI file
-                Dim limit As DateTime = DateTime.Now.AddSeconds(20)
-                Do Until File.Exists(IniFile) OrElse program.HasExited OrElse DateTime.Now > limit
-                    Threading.Thread.Sleep(100)
-                Loop
-                Assert.True(File.Exists(IniFile))
-                Threading.Thread.Sleep(500)
-                Assert.False(program.HasExited)
-            Finally
-                If Not program.HasExited Then
-                    program.Kill()
-                End If
-            End Try
-        End Using
+        Dim program As Process = Process.Start(New ProcessStartInfo("mono", "Tottokun.exe") With {
+            .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True,
+            .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory})
+        Try
+            ' the main window's Load reads the settings, which makes the folder and the INI file
+            Dim limit As DateTime = DateTime.Now.AddSeconds(20)
+            Do Until File.Exists(IniFile) OrElse program.HasExited OrElse DateTime.Now > limit
+                Threading.Thread.Sleep(100)
+            Loop
+            Assert.True(File.Exists(IniFile))
+            Threading.Thread.Sleep(500)
+            Assert.False(program.HasExited)
+        Finally
+            StopProcess(program)
+        End Try
     End Sub
 
     <Fact>

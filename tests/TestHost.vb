@@ -17,14 +17,21 @@ Module Ui
             Return
         End If
         Dim ready As New ManualResetEvent(False)
+        Dim failure As Exception = Nothing
         Dim t As New Thread(Sub()
+                                Try
+                                    prvHost = New Control()
+                                    prvHost.CreateControl()
+                                Catch ex As Exception
+                                    failure = ex
+                                    ready.Set()
+                                    Return
+                                End Try
                                 AddHandler Application.ThreadException, Sub(s, e)
                                                                             SyncLock prvErrors
                                                                                 prvErrors.Add(e.Exception)
                                                                             End SyncLock
                                                                         End Sub
-                                prvHost = New Control()
-                                prvHost.CreateControl()
                                 ready.Set()
                                 Application.Run()
                             End Sub)
@@ -32,6 +39,10 @@ Module Ui
         t.SetApartmentState(ApartmentState.STA)
         t.Start()
         ready.WaitOne()
+        If failure IsNot Nothing Then
+            prvHost = Nothing
+            Throw New InvalidOperationException("the form thread could not start", failure)
+        End If
     End Sub
 
     Public Function Run(Of T)(ByVal f As Func(Of T)) As T
@@ -168,4 +179,15 @@ Module Settings
                           Return main
                       End Function)
     End Function
+End Module
+
+''' <summary>The helper processes a test starts, stopped by their id when it ends.</summary>
+Module Processes
+    Public Sub StopProcess(ByVal proc As Process)
+        If Not proc.HasExited Then
+            proc.Kill()
+            proc.WaitForExit()
+        End If
+        proc.Dispose()
+    End Sub
 End Module
