@@ -566,7 +566,8 @@ Public Class frmCollectOne
 
         ' メール送信 ＆ Log_R情報クリア
         Send_Mail_Process(gSetLogFile)
-        ' Clearing after the send keeps each mail from repeating earlier records.
+        ' The list is cleared after the send, and the screen's own log file put back for the next
+        ' record.
         gSetLogFile.Clear()
         gSetLogFile.Add(SetLogFile(gSetLogFile))   '次の記録の保存先
 
