@@ -41,7 +41,7 @@ Public Class frmCollectImage
     Private Sub frmCollectImage_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
 
         '通信接続中なら画面を閉じない
-        If (btnDisConnect.Enabled) = True Then
+        If Not btnConnect.Enabled Then
             MessageBox.Show("接続中に終了は出来ません", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
             e.Cancel = True
             Exit Sub

@@ -91,7 +91,7 @@ Public Class frmCollectMulti
         '以下の処理は別スレッドで制御している為、先に制御を返す
 
         'ポートが開かれていれば警告
-        If btnDisConnect.Enabled Then
+        If Not btnConnect.Enabled Then
             ' Closing is refused while connected; the port is only closed by the disconnect
             ' button.
             MessageBox.Show("接続中に終了は出来ません", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -45,7 +45,7 @@ Public Class frmCollectOne
     ''' <remarks></remarks>
     Private Sub frmCollectOne_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         '--- 接続中ならクローズ処理をキャンセル ---
-        If btnDisConnect.Enabled Then
+        If Not btnConnect.Enabled Then
             MessageBox.Show("接続中に終了は出来ません", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
             e.Cancel = True
             Exit Sub

@@ -176,6 +176,49 @@ Public Class CollectTests
         Assert.True(closed.WaitOne(10000))
     End Sub
 
+    ''' <summary>
+    ''' Opens a screen, connects, types the codes and presses 撮影. The window is closed when the
+    ''' image transfer turns 切断 off, as a user closes it then: that is refused, and the record is
+    ''' saved all the same.
+    ''' </summary>
+    Private Sub CloseIsRefusedWhileTheImageIsTransferred(Of T As Form)(ByVal screen As Func(Of frmMain, Button), ByVal codes As String(), ByVal connection As Integer)
+        Dim frm As T = Nothing
+        Dim closed = Open(Of T)(screen, frm)
+        Dim find As Func(Of String, Control) = Function(name) frm.Controls.Find(name, True)(0)
+        Dim disconnect As Control = find("btnDisConnect")
+        Dim tried As Boolean = False
+        Ui.Run(Sub()
+                   AddHandler disconnect.EnabledChanged,
+                       Sub(s, e)
+                           If Not disconnect.Enabled AndAlso Not tried Then
+                               tried = True
+                               frm.BeginInvoke(New MethodInvoker(AddressOf frm.Close))
+                           End If
+                       End Sub
+                   CType(find("btnConnect"), Button).PerformClick()
+               End Sub)
+        prvDevice.WaitLine("connected", connection)
+        For Each code As String In codes
+            prvDevice.Type(code)
+        Next
+        Ui.WaitFor(Function() find("btnPhotoShot").Enabled, "the shoot button")
+        Ui.Run(Sub() CType(find("btnPhotoShot"), Button).PerformClick())
+        Assert.Contains("接続中に終了は出来ません", CloseMessageBox())
+        Ui.WaitFor(Function() find("lblImageNum").Text = "1", "the record after the refused close")
+        Ui.Run(Sub() CType(disconnect, Button).PerformClick())
+        Ui.Run(Sub() frm.Close())
+        Assert.True(closed.WaitOne(10000))
+    End Sub
+
+    <Fact>
+    Public Sub EachScreenRefusesToCloseWhileAnImageIsTransferred()
+        Settings.Fresh(BASE_INI & "IMGFLID=True" & vbCrLf & "IMGFLNAME=t" & vbCrLf & "IMGSTMTD=0" & vbCrLf & "MULTIIMG=1" & vbCrLf)
+        CloseIsRefusedWhileTheImageIsTransferred(Of frmCollectImage)(Function(m) m.BtnImage, {}, 1)
+        CloseIsRefusedWhileTheImageIsTransferred(Of frmCollectOne)(Function(m) m.BtnCodeImage, {"G1"}, 2)
+        CloseIsRefusedWhileTheImageIsTransferred(Of frmCollectMulti)(Function(m) m.BtnMultiCodeImage, {"H1", "H2"}, 3)
+        Assert.Equal({"01,1_t.jpg", "02,G1,1_t.jpg", "03,H1,H2,1_t.jpg"}, LogLines())
+    End Sub
+
     <Fact>
     Public Sub ConnectWithoutADeviceTellsAndStaysDisconnected()
         Settings.Fresh(BASE_INI.Replace("COM1", "COM9"))
