@@ -637,8 +637,8 @@ Public Class frmCollectMulti
 
                 'リードコードなし
             ElseIf GetResult = -4 Then
-                ' Returns without re-arming RcvDataTimer, so barcode polling stays stopped on this
-                ' code.
+                ' No code was read: the read is passed over and polling goes on.
+                RcvDataTimer.Enabled = True
                 Exit Sub
 
                 'エラー

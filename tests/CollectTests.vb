@@ -146,7 +146,7 @@ Public Class CollectTests
     End Sub
 
     <Fact>
-    Public Sub NoCodeYetKeepsPollingAndAFailedReadStopsIt()
+    Public Sub NoCodeYetOrAFailedReadKeepsPollingAndTheOneScreenTellsOfIt()
         Settings.Fresh(BASE_INI & "MULTIBCD=2" & vbCrLf)
         Dim frm As frmCollectMulti = Nothing
         Dim closed = Open(Of frmCollectMulti)(Function(m) m.BtnMultiCodeImage, frm)
@@ -155,10 +155,11 @@ Public Class CollectTests
         prvDevice.WaitLine("connected")
         Threading.Thread.Sleep(500)
         Assert.True(Ui.Run(Function() frm.RcvDataTimer.Enabled AndAlso frm.btnDisConnect.Enabled))
+        ' 複数 passes over a failed read and reads the next code
         prvDevice.Type("NOREAD")
-        Ui.WaitFor(Function() Not frm.RcvDataTimer.Enabled, "polling to stop")
-        Assert.Equal("", Ui.Run(Function() frm.txtGetBarcode1.Text))
-        Assert.Null(Ui.Run(Function() MessageBoxOpen()))
+        prvDevice.Type("E1")
+        Ui.WaitFor(Function() frm.txtGetBarcode1.Text = "<STX>E1<ETX>", "the code after the failed read")
+        Assert.True(Ui.Run(Function() frm.RcvDataTimer.Enabled AndAlso MessageBoxOpen() Is Nothing))
         Ui.Run(Sub() frm.btnDisConnect.PerformClick())
         Ui.Run(Sub() frm.Close())
         Assert.True(closed.WaitOne(10000))
