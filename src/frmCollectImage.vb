@@ -455,7 +455,8 @@ Public Class frmCollectImage
 
             If ret_code < 0 Then
                 Error_Message(ret_code)
-                btnConnect.Enabled = True
+                btnDisConnect.Enabled = True
+                btnDisConnect.PerformClick()
                 Exit Sub
             Else
                 'タイマー再起動

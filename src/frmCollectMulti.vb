@@ -776,6 +776,8 @@ Public Class frmCollectMulti
 
             If SendResult < 0 Then
                 Error_Message(SendResult)
+                btnDisConnect.Enabled = True
+                btnDisConnect.PerformClick()
                 btnConnect.Enabled = True
                 btnInitNum.Enabled = True
                 nudBarCodeNum.Enabled = True
