@@ -427,14 +427,13 @@ Module mdlFileIO
                     ' ImgFileStartPos is 1-based. When the barcode is no longer than
                     ' ImgFileGetDigit, everything from the start position to the end is kept. For
                     ' example, "ABCDE" with start 2 and 10 digits gives "BCDE". A start past the
-                    ' end of the barcode throws ArgumentOutOfRangeException.
-                    strFile &= ToFileNamePart(aStrBcd.Substring(CInt(gSetImage.ImgFileStartPos - 1), aStrBcd.Length - CInt(gSetImage.ImgFileStartPos - 1)))
+                    ' end of the barcode gives nothing.
+                    strFile &= ToFileNamePart(Mid(aStrBcd, CInt(gSetImage.ImgFileStartPos)))
                 Else
-                    ' Otherwise exactly ImgFileGetDigit characters are taken. For example,
-                    ' "ABCDEFGHIJKL" with start 3 and 5 digits gives "CDEFG". StartPos - 1 +
-                    ' GetDigit must not exceed the barcode length, or Substring throws; length 12
-                    ' with start 5 and 10 digits would need 14 characters.
-                    strFile &= ToFileNamePart(aStrBcd.Substring(CInt(gSetImage.ImgFileStartPos - 1), CInt(gSetImage.ImgFileGetDigit)))
+                    ' Otherwise ImgFileGetDigit characters are taken, or those up to the end. For
+                    ' example, "ABCDEFGHIJKL" with start 3 and 5 digits gives "CDEFG", and with
+                    ' start 9 gives "IJKL".
+                    strFile &= ToFileNamePart(Mid(aStrBcd, CInt(gSetImage.ImgFileStartPos), CInt(gSetImage.ImgFileGetDigit)))
                 End If
             End If
         Else

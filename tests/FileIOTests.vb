@@ -92,6 +92,9 @@ Public Class FileIOTests
         ' longer than the digits: exactly the digits from the start position
         Assert.Equal(Path.Combine(Home, "img", "7_CDEFG.jpg"), MakeFileName(7, "ABCDEFGHIJKL"))
         Assert.True(Directory.Exists(Path.Combine(Home, "img")))
+        ' longer than the digits, or not, with the digits running past the end: what is there
+        Assert.Equal(Path.Combine(Home, "img", "8_CDEF.jpg"), MakeFileName(8, "ABCDEF"))
+        Assert.Equal(Path.Combine(Home, "img", "9_.jpg"), MakeFileName(9, "A"))
         ' no longer than the digits: from the start position to the end, invalid characters replaced
         gSetImage.ImageFormat = 1
         Assert.Equal(Path.Combine(Home, "img", "2_C_D.bmp"), MakeFileName(2, "ABC/D"))
