@@ -59,6 +59,51 @@ Public Class MailTests
     End Sub
 
     <Fact>
+    Public Sub TheImageAndMultiScreensGoOnLoggingAfterEachMail()
+        Fresh("SDTIMING=1" & vbCrLf)
+        Dim nl As String = Environment.NewLine
+        Using device As New DeviceProcess()
+            Dim img As frmCollectImage = Nothing
+            Dim closed = CollectTests.Open(Of frmCollectImage)(Function(m) m.BtnImage, img)
+            ' the next code once the image is shown: Mono's PictureBox throws on a new image while
+            ' it still loads the last
+            Dim shown As Boolean = False
+            Ui.Run(Sub()
+                       AddHandler img.picGetImage.LoadCompleted, Sub(s, e) shown = True
+                       img.btnConnect.PerformClick()
+                   End Sub)
+            device.WaitLine("connected")
+            device.Type("K1")
+            AssertLogMail(prvServer.WaitMessages(1)(0), "K1.jpg" & nl)
+            Ui.WaitFor(Function() shown, "the image shown")
+            device.Type("K2")
+            AssertLogMail(prvServer.WaitMessages(2)(1), "K1.jpg" & nl & "K2.jpg" & nl)
+            Ui.Run(Sub() img.btnDisConnect.PerformClick())
+            Ui.Run(Sub() img.Close())
+            Assert.True(closed.WaitOne(10000))
+
+            Dim multi As frmCollectMulti = Nothing
+            closed = CollectTests.Open(Of frmCollectMulti)(Function(m) m.BtnMultiCodeImage, multi)
+            Ui.Run(Sub() multi.btnConnect.PerformClick())
+            device.WaitLine("connected", 2)
+            Dim strLog As String = "K1.jpg" & nl & "K2.jpg" & nl
+            Dim intMails As Integer = 2
+            For Each record As String() In {({"J1", "J2"}), ({"J3", "J4"})}
+                device.Type(record(0))
+                Ui.WaitFor(Function() multi.txtGetBarcode1.Text = "<STX>" & record(0) & "<ETX>" AndAlso
+                               multi.picGetImage1.ImageLocation <> "" AndAlso multi.RcvDataTimer.Enabled, "the first image")
+                device.Type(record(1))
+                strLog &= String.Join(",", record) & "," & record(0) & ".jpg," & record(0) & ".jpg" & nl
+                intMails += 1
+                AssertLogMail(prvServer.WaitMessages(intMails).Last(), strLog)
+            Next
+            Ui.Run(Sub() multi.btnDisConnect.PerformClick())
+            Ui.Run(Sub() multi.Close())
+            Assert.True(closed.WaitOne(10000))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ClosingAScreenMailsTheLogAndDeletesItAfter()
         Fresh("SDTIMING=2" & vbCrLf & "AFDEL=True" & vbCrLf)
         WriteLog("01,1.jpg" & vbCrLf)
