@@ -119,7 +119,7 @@ Partial Class frmSetMail
         '
         Me.nudPortNum.ImeMode = System.Windows.Forms.ImeMode.Disable
         Me.nudPortNum.Location = New System.Drawing.Point(495, 74)
-        Me.nudPortNum.Maximum = New Decimal(New Integer() {65536, 0, 0, 0})
+        Me.nudPortNum.Maximum = New Decimal(New Integer() {65535, 0, 0, 0})
         Me.nudPortNum.Name = "nudPortNum"
         Me.nudPortNum.Size = New System.Drawing.Size(80, 19)
         Me.nudPortNum.TabIndex = 3

@@ -394,6 +394,11 @@ Module mdlFileIO
 
         'フォルダ名
         strFolder = Path.Combine(gSetImage.ImgFolderPath, gSetImage.ImgFolderName)
+        ' When path and name are both empty, the pictures folder is used, and the date and time
+        ' suffixes below still apply to it.
+        If strFolder = "" Then
+            strFolder = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyPictures), APP_FOLDER)
+        End If
         ' Example: path "D:\img", name "Shot" and both flags on give
         ' "D:\img\Shot_yyyyMMdd_HHmmss". With the time flag on, each distinct second gets its own
         ' folder.
@@ -402,12 +407,6 @@ Module mdlFileIO
         End If
         If gSetImage.ImgFolderTime Then
             strFolder = strFolder & "_" & strTime
-        End If
-        ' This check runs after the date and time suffixes, so it only applies when path and name
-        ' are both empty and neither flag is set. With only the date flag on, the folder becomes
-        ' "_yyyyMMdd", relative to the current directory.
-        If strFolder = "" Then
-            strFolder = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyPictures), APP_FOLDER)
         End If
         If Not Directory.Exists(strFolder) Then
             Directory.CreateDirectory(strFolder)
@@ -562,7 +561,7 @@ Module mdlFileIO
 
             'フォルダ名
             strFolder = Path.Combine(gSetLog.FolderPath, gSetLog.FolderName)
-            ' Unlike the image folder, this fallback runs before the suffixes, so date and time
+            ' As for the image folder, this fallback runs before the suffixes, so date and time
             ' still apply to it, giving Documents\APP_FOLDER_yyyyMMdd. With no suffix, it is the
             ' same folder that holds the INI file.
             If strFolder = "" Then
@@ -734,6 +733,7 @@ Module mdlFileIO
             ' the next record has to come after this line.
             msg.Attachments.Dispose()
             msg.Dispose()
+            smtp.Dispose()
 
             '送信後削除
             If gSetMail.AfterDelete Then
@@ -744,6 +744,7 @@ Module mdlFileIO
         Catch ex As Exception
             msg.Attachments.Dispose()
             msg.Dispose()
+            smtp.Dispose()
             MessageBox.Show("メール送信に失敗しました", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Hand)
         End Try
     End Sub
