@@ -56,7 +56,7 @@ Public Class frmCollectImage
             picGetImage.ImageLocation = ""
 
             '終了時送信がONなら送信処理へ
-            If gSetMail.SendTiming = 2 Then
+            If gSetMail.SendTiming = SetEnum.SEND_TIMING_MENU Then
                 Send_Mail_Process(gSetLogFile)
                 gSetLogFile.Clear()
             End If
@@ -250,7 +250,7 @@ Public Class frmCollectImage
 
 
         '保存時送信なら
-        If gSetMail.SendTiming = 1 Then
+        If gSetMail.SendTiming = SetEnum.SEND_TIMING_ONE Then
             Send_Mail_Process(gSetLogFile)
             gSetLogFile.Clear()
             gSetLogFile.Add(SetLogFile(gSetLogFile))   '次の記録の保存先
@@ -311,7 +311,7 @@ Public Class frmCollectImage
         End If
 
         '送信タイミング(時間ごと）
-        If gSetMail.SendTiming = 4 Then
+        If gSetMail.SendTiming = SetEnum.SEND_TIMING_TIME Then
             ' The interval is SpecifiedTime hours, e.g. 4 × 60 × 60 × 1000 = 14,400,000 ms for 4.
             MailTimer.Interval = CInt((gSetMail.SpecifiedTime * 60 * 60 * 1000))
             MailTimer.Enabled = True

@@ -125,9 +125,9 @@ Public Class frmCollectMulti
             gCollBarCode(i).Text = ""
         Next i
 
-        ' SendTiming 2 mails the log when the screen closes. SendTiming 1 mails after each record
-        ' in DataSave, and 4 uses MailTimer.
-        If gSetMail.SendTiming = 2 Then
+        ' SEND_TIMING_MENU mails the log when the screen closes. SEND_TIMING_ONE mails after each
+        ' record in DataSave, and SEND_TIMING_TIME uses MailTimer.
+        If gSetMail.SendTiming = SetEnum.SEND_TIMING_MENU Then
             'ログファイルオブジェクトを送る
             Send_Mail_Process(gSetLogFile)
             gSetLogFile.Clear()
@@ -460,7 +460,7 @@ Public Class frmCollectMulti
         nudImageNum.Value = gSetImage.MultiImgNum
 
         'メール送信用のタイマー
-        If gSetMail.SendTiming = 4 Then
+        If gSetMail.SendTiming = SetEnum.SEND_TIMING_TIME Then
             ' The interval is SpecifiedTime hours, e.g. 4 × 60 × 60 × 1000 = 14,400,000 ms for 4,
             ' which fits the Integer that Timer.Interval takes.
             MailTimer.Interval = CInt(CLng(gSetMail.SpecifiedTime) * 60 * 60 * 1000)
@@ -584,7 +584,7 @@ Public Class frmCollectMulti
 
         '------------------------------------------------------------
         'メール送信タイミングによる送信
-        If gSetMail.SendTiming = 1 Then
+        If gSetMail.SendTiming = SetEnum.SEND_TIMING_ONE Then
             'ログファイルオブジェクトを送る
             Send_Mail_Process(gSetLogFile)
             gSetLogFile.Clear()

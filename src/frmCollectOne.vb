@@ -62,7 +62,7 @@ Public Class frmCollectOne
         txtGetBarcode.Text = ""
 
         ' 終了時に送信なら残ったログをメール送信してからクリア
-        If gSetMail.SendTiming = 2 Then
+        If gSetMail.SendTiming = SetEnum.SEND_TIMING_MENU Then
             Send_Mail_Process(gSetLogFile)
             gSetLogFile.Clear()
         End If
@@ -257,7 +257,7 @@ Public Class frmCollectOne
         SetLogData(gSetLogFile(gSetLogFile.Count - 1).ToString, "02", StrLogDat)
 
         ' コード読取・撮影時に送信なら、ここでメールの送信を行う
-        If gSetMail.SendTiming = 1 Then
+        If gSetMail.SendTiming = SetEnum.SEND_TIMING_ONE Then
             Send_Mail_Process(gSetLogFile)
             gSetLogFile.Clear()
             gSetLogFile.Add(SetLogFile(gSetLogFile))   '次の記録の保存先
@@ -299,7 +299,7 @@ Public Class frmCollectOne
         End If
 
         ' 時間指定の場合のみ、指定時間間隔毎に送信処理を行うタイマーを設定
-        If gSetMail.SendTiming = 4 Then
+        If gSetMail.SendTiming = SetEnum.SEND_TIMING_TIME Then
             ' 時間指定値 [時] ⇒ Mill秒 に変換してタイマーの時間にセット
             MailTimer.Interval = CInt(gSetMail.SpecifiedTime * 60 * 60 * 1000)
             MailTimer.Enabled = True

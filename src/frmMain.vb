@@ -111,7 +111,7 @@ Public Class frmMain
     Private Sub BtnEnd_Click(sender As Object, e As EventArgs) Handles BtnEnd.Click
 
         ' Mail goes out before Close; if Send_Mail_Process throws, the form stays open.
-        If gSetMail.SendTiming = 3 Then ' 終了時
+        If gSetMail.SendTiming = SetEnum.SEND_TIMING_APPLICATION Then ' 終了時
             Call Send_Mail_Process(gSetLogFile)
         End If
 

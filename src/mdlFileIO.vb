@@ -625,9 +625,9 @@ Module mdlFileIO
 
             '区切り文字
             Select Case gSetLog.DataDivision
-                Case 0
+                Case LogDataDivision.CommaDivision
                     strDiv = ","
-                Case 1
+                Case LogDataDivision.TabDivision
                     strDiv = vbTab
                 Case Else
                     ' Any other DataDivision value uses DivString as is; an empty DivString runs
@@ -694,7 +694,7 @@ Module mdlFileIO
             ' The settings checks sit inside the loop, so any one empty file cancels the send
             ' without a message. With an empty list, none of these checks run and a message
             ' without attachments is sent.
-            If Not gSetLog.SetFlg Or gSetMail.SendTiming = 0 Or gSetMail.MailSMTP.Length = 0 Or fi.Length = 0 Then
+            If Not gSetLog.SetFlg Or gSetMail.SendTiming = SetEnum.SEND_TIMING_NONE Or gSetMail.MailSMTP.Length = 0 Or fi.Length = 0 Then
                 Exit Sub
             End If
         Next
