@@ -93,9 +93,9 @@ Public Class frmSetImage
     End Sub
 
     ''' <summary>
-    ''' ログフォルダ参照処理
+    ''' 画像フォルダ参照処理
     ''' </summary>
-    Private Sub btnLogFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImageFolder.Click
+    Private Sub btnImageFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImageFolder.Click
         '初期に表示される場所
         dlgFolderBrowser.SelectedPath = lblImageFolder.Text
         'ダイアログタイトル
