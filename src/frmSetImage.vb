@@ -141,7 +141,7 @@ Public Class frmSetImage
         If gSetImage.ImgFolderName <> "" Then
             txtImageFolder.Text = gSetImage.ImgFolderName
         Else
-            txtImageFolder.Text = "撮っと君".Replace("\", "")
+            txtImageFolder.Text = APP_FOLDER
         End If
 
         'フォルダ用日付
