@@ -324,7 +324,7 @@ Public Class frmSetImage
         nudJPEGQuality.Value = gSetImage.ImgJPEGQuality
 
         'イメージ回転
-        Select Case gSetImage.ImageRocation
+        Select Case gSetImage.ImageRotation
             ' Code n means n × 90 degrees, for example 3 = 270度. SettingData uses the same codes,
             ' and unknown codes show as 0度.
             Case 0
@@ -525,21 +525,21 @@ Public Class frmSetImage
         'イメージ回転
         If rdoRotation0.Checked = True Then
             ' Codes 0-3 must match the rotation Select Case in IniSetting.
-            gSetImage.ImageRocation = 0
+            gSetImage.ImageRotation = 0
 
         ElseIf rdoRotation90.Checked = True Then
-            gSetImage.ImageRocation = 1
+            gSetImage.ImageRotation = 1
 
         ElseIf rdoRotation180.Checked = True Then
-            gSetImage.ImageRocation = 2
+            gSetImage.ImageRotation = 2
 
         ElseIf rdoRotation270.Checked = True Then
-            gSetImage.ImageRocation = 3
+            gSetImage.ImageRotation = 3
 
 
         Else
             ' Reached only when no rotation button is checked. The result is the same as 0度.
-            gSetImage.ImageRocation = 0
+            gSetImage.ImageRotation = 0
 
         End If
 

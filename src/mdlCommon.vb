@@ -54,7 +54,7 @@ Module mdlCommon
     ' 戻り値　　：コマンド（STX IMGSHP,形式,JPEG品質,回転,グレー,ホワイト,ヒストグラム,ノイズ除去 ETX）
     '
     Public Function MakeSendIMGSHP() As String
-        Return STX & String.Join(",", "IMGSHP", gSetImage.ImageFormat, gSetImage.ImgJPEGQuality, gSetImage.ImageRocation,
+        Return STX & String.Join(",", "IMGSHP", gSetImage.ImageFormat, gSetImage.ImgJPEGQuality, gSetImage.ImageRotation,
                                  ToFlag(gSetImage.ImgGrayScale), gSetImage.ImageWhite, ToFlag(gSetImage.ImgHistoGram),
                                  ToFlag(gSetImage.ImgNoiseRemove)) & ETX
     End Function

@@ -159,7 +159,7 @@ Module mdlFileIO
         gSetImage.ImgNoiseRemove = GetINIValue(INI_KEY_IMGNOISE, INI_SECTION_IMG, False)
 
         gSetImage.ImgJPEGQuality = GetINIValue(INI_KEY_IMGJPEGQT, INI_SECTION_IMG, 50)
-        gSetImage.ImageRocation = GetINIValue(INI_KEY_IMGROCATE, INI_SECTION_IMG, 0)     '追加
+        gSetImage.ImageRotation = GetINIValue(INI_KEY_IMGROCATE, INI_SECTION_IMG, 0)     '追加
         gSetImage.MultiBcdNum = GetINIValue(INI_KEY_MULTIBCD, INI_SECTION_IMG, 2)       '追加
         gSetImage.MultiImgNum = GetINIValue(INI_KEY_MULTIIMG, INI_SECTION_IMG, 2)       '追加
     End Sub
@@ -252,7 +252,7 @@ Module mdlFileIO
         SetINIValue(gSetImage.ImgHistoGram, INI_KEY_IMGHISTO, INI_SECTION_IMG)
         SetINIValue(gSetImage.ImgNoiseRemove, INI_KEY_IMGNOISE, INI_SECTION_IMG)
         SetINIValue(gSetImage.ImgJPEGQuality, INI_KEY_IMGJPEGQT, INI_SECTION_IMG)
-        SetINIValue(gSetImage.ImageRocation, INI_KEY_IMGROCATE, INI_SECTION_IMG)
+        SetINIValue(gSetImage.ImageRotation, INI_KEY_IMGROCATE, INI_SECTION_IMG)
         SetINIValue(gSetImage.MultiBcdNum, INI_KEY_MULTIBCD, INI_SECTION_IMG)
         SetINIValue(gSetImage.MultiImgNum, INI_KEY_MULTIIMG, INI_SECTION_IMG)
     End Sub

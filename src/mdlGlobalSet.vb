@@ -88,7 +88,7 @@ Module mdlGlobalSet
         Public ImgHistoGram As Boolean
         Public ImgNoiseRemove As Boolean
         Public ImgJPEGQuality As UInteger
-        Public ImageRocation As UInteger
+        Public ImageRotation As UInteger
         Public MultiBcdNum As UInteger
         Public MultiImgNum As UInteger
     End Structure

@@ -24,7 +24,7 @@ Public Class CommandTests
         gSetImage.ImgExposureTime = 20
         gSetImage.ImageFormat = 3
         gSetImage.ImgJPEGQuality = 90
-        gSetImage.ImageRocation = 2
+        gSetImage.ImageRotation = 2
         gSetImage.ImgGrayScale = False
         gSetImage.ImageWhite = 200
         gSetImage.ImgHistoGram = False

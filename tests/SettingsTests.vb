@@ -129,7 +129,7 @@ Public Class SettingsTests
         Assert.True(gSetImage.ImgGrayScale)
         Assert.Equal(1UI, gSetImage.ImgShotMethod)
         Assert.Equal(2UI, gSetImage.ImageFormat)
-        Assert.Equal(3UI, gSetImage.ImageRocation)
+        Assert.Equal(3UI, gSetImage.ImageRotation)
         Ui.Run(Sub() main.Close())
     End Sub
 
