@@ -313,7 +313,7 @@ Public Class frmCollectImage
         '送信タイミング(時間ごと）
         If gSetMail.SendTiming = SetEnum.SEND_TIMING_TIME Then
             ' The interval is SpecifiedTime hours, e.g. 4 × 60 × 60 × 1000 = 14,400,000 ms for 4.
-            MailTimer.Interval = CInt((gSetMail.SpecifiedTime * 60 * 60 * 1000))
+            MailTimer.Interval = CInt(gSetMail.SpecifiedTime * 60 * 60 * 1000)
             MailTimer.Enabled = True
         End If
     End Sub

@@ -158,7 +158,7 @@ Public Class frmCollectMulti
         ' The first three characters of the port name are dropped and the rest is parsed, e.g.
         ' "COM12" gives 12. A shorter name or a non-numeric rest throws before the port is opened.
         ' A negative return is an error code, not a port handle.
-        gIntPortNum = WelHwComDll.WelHwCom_PortOpen(CInt(UInt32.Parse((gSetComm.PortNum).Substring(3))), gSetComm.BaudRate, gSetComm.DataBit, _
+        gIntPortNum = WelHwComDll.WelHwCom_PortOpen(CInt(UInt32.Parse(gSetComm.PortNum.Substring(3))), gSetComm.BaudRate, gSetComm.DataBit, _
                                                      gSetComm.StopBit, gSetComm.ParityNum, gSetComm.FlowCtrl, 50)
         'エラーコード取得
         If gIntPortNum < 0 Then
@@ -463,7 +463,7 @@ Public Class frmCollectMulti
         If gSetMail.SendTiming = SetEnum.SEND_TIMING_TIME Then
             ' The interval is SpecifiedTime hours, e.g. 4 × 60 × 60 × 1000 = 14,400,000 ms for 4,
             ' which fits the Integer that Timer.Interval takes.
-            MailTimer.Interval = CInt(CLng(gSetMail.SpecifiedTime) * 60 * 60 * 1000)
+            MailTimer.Interval = CInt(gSetMail.SpecifiedTime * 60 * 60 * 1000)
             MailTimer.Enabled = True
         End If
 
@@ -924,7 +924,7 @@ Public Class frmCollectMulti
         Else
             'トリガータイミングごとに画像を保存する場合
             'ここのバーコードは精査された後のバーコードなので、削除文字なし
-            ImageName = MakeFileName(gIntAutoID, gStrBcdData(0).ToString)
+            ImageName = MakeFileName(gIntAutoID, gStrBcdData(0))
             ' The name is recorded before the receive; gIntImgFocus is advanced only in
             ' btnPhotoSave_Click.
             gStrImgData(gIntImgFocus) = ImageName

@@ -76,8 +76,8 @@ Public Class frmCollectOne
     ''' <remarks>フォームのリサイズをする為、リサイズ時にイメージもリサイズする</remarks>
     Private Sub frmCollectOne_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
         Dim objFrm As Control = DirectCast(sender, Control)
-        Dim dblMagWidth As Double = CDbl(objFrm.Width) / CDbl(FORM_DEFAULT_WIDTH)
-        Dim dblMagHeight As Double = CDbl(objFrm.Height) / CDbl(FORM_DEFAULT_HEIGHT)
+        Dim dblMagWidth As Double = objFrm.Width / FORM_DEFAULT_WIDTH
+        Dim dblMagHeight As Double = objFrm.Height / FORM_DEFAULT_HEIGHT
 
         '--- イメージ表示位置・サイズを変更 ---
         If dblMagWidth < dblMagHeight Then
@@ -234,7 +234,7 @@ Public Class frmCollectOne
         If gSetImage.ImgSaveResult = True Then
             ' The temporary image is renamed using the current auto ID and barcode, before the ID
             ' is incremented below.
-            gStrImgData = ChangeFileName(gIntAutoID, gStrBcdData.ToString)
+            gStrImgData = ChangeFileName(gIntAutoID, gStrBcdData)
         End If
 
         '--- ボタン無効化 ---
