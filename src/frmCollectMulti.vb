@@ -358,8 +358,7 @@ Public Class frmCollectMulti
             ' With ImgSaveResult the shot was received under the name from MakeTmpFileName. The
             ' name for the log comes from ChangeFileName, using the current auto ID and the first
             ' barcode, before both counters advance below.
-            Dim strChangeImgPath As String = ChangeFileName(gIntAutoID, gStrBcdData(0).ToString)
-            gStrImgData(gIntImgFocus) = strChangeImgPath
+            gStrImgData(gIntImgFocus) = ChangeFileName(gIntAutoID, gStrBcdData(0))
         End If
 
         btnPhotoShot.Enabled = False

@@ -516,7 +516,6 @@ Module mdlFileIO
     ' 戻り値　　：保存ファイルのフルパス
     '
     Public Function ChangeFileName(ByVal aIntNum As Integer, ByVal aStrBcd As String) As String
-        Dim strResult As String
         Dim strNewFile As String = ""
         Dim strTmpFile As String = MakeTmpFileName()
 
@@ -525,8 +524,7 @@ Module mdlFileIO
         ' shots in the same second with the same name parts produce the same target.
         File.Move(strTmpFile, strNewFile)
 
-        strResult = strNewFile
-        Return strResult
+        Return strNewFile
     End Function
     '
     ' 関数名　　：DeleteTempFile
@@ -548,7 +546,6 @@ Module mdlFileIO
     ' 戻り値　　：ログファイルのフルパス
     '
     Public Function SetLogFile(ByVal lStrFileName As ArrayList) As String
-        Dim strResult As String
         Dim strFolder As String = ""
         Dim strFile As String = ""
         Dim strPath As String = ""
@@ -602,8 +599,7 @@ Module mdlFileIO
             End If
         Next
 
-        strResult = strPath
-        Return strResult
+        Return strPath
     End Function
     '
     ' 関数名　　：SetLogData
