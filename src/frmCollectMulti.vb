@@ -62,7 +62,7 @@ Public Class frmCollectMulti
     Dim gIntImgNum As Integer
     'バーコードフォーカス
     Dim gIntBcdFocus As Integer
-    '画像枚数
+    '画像フォーカス
     Dim gIntImgFocus As Integer
     '切断フラグ
     Dim gBoolEndFlg As Boolean

@@ -80,7 +80,7 @@ Public Class frmSetMail
         Else
             chkSSLSet.Checked = False
         End If
-        ' The port control's range is 0 to 65536, so a stored port outside it throws on
+        ' The port control's range is 0 to 65535, so a stored port outside it throws on
         ' assignment.
         nudPortNum.Value = gSetMail.MailPortNum
         txtUserName.Text = gSetMail.MailUser
